@@ -1,0 +1,31 @@
+Public Class Form_見本
+    Private Sub Form_Mark見本_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    Private Sub Form_Mark見本_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+
+        ' A value of 0 is Normal, so a minimized or maximized size is never saved.
+        If Me.WindowState = 0 AndAlso
+            Me.Size <> My.Settings.mkdSize Then
+            My.Settings.mkdSize = Me.Size
+        End If
+        FM_見本isOpen = False
+    End Sub
+
+    Private Sub OpenWaterMark()
+    End Sub
+
+    Private Sub Form_Mark見本_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+
+        Select Case e.KeyData
+        Case Keys.C
+            ' Closing the owner also closes this owned window.
+            Me.Owner.Close()
+        Case Keys.Back
+                '何もしない。
+
+        End Select
+
+    End Sub
+End Class
