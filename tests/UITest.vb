@@ -11,6 +11,8 @@ Public MustInherit Class UITest
     Private ReadOnly 予定 As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private ReadOnly 済み As New HashSet(Of Form)
     Private WithEvents Timer1 As New Timer With {.Interval = 20}
+    Private 待ち As Integer
+    Private 予定外 As String
 
     Protected Sub New()
         Directory.CreateDirectory(Dir)
@@ -21,6 +23,7 @@ Public MustInherit Class UITest
         Main = 画像一括縮小.My.MyProject.Forms.Form画像一括copy
         Main.Show()
         Application.DoEvents()
+        Timer1.Start()
     End Sub
 
     Friend ReadOnly Property Settings As 画像一括縮小.My.MySettings
@@ -34,7 +37,6 @@ Public MustInherit Class UITest
     ''' </summary>
     Protected Sub WhenShown(Of T As Form)(act As Action(Of T))
         予定.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(CType(f, T))))
-        Timer1.Start()
     End Sub
 
     ''' <summary>
@@ -50,13 +52,28 @@ Public MustInherit Class UITest
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If 予定.Count = 0 Then Exit Sub
+        待ち += 1
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Visible AndAlso f.GetType() Is 予定(0).Key AndAlso 済み.Add(f) Then
+            If 予定.Count > 0 AndAlso f.Visible AndAlso f IsNot Main AndAlso 予定(0).Key.IsInstanceOfType(f) AndAlso 済み.Add(f) Then
+                ' Once hidden, the form may be shown and answered again.
+                AddHandler f.VisibleChanged, Sub() If f.Visible = False Then 済み.Remove(f)
                 Dim act As Action(Of Form) = 予定(0).Value
                 予定.RemoveAt(0)
-                act(f)
+                待ち = 0
+                ' Run after this tick, so a dialog that act opens gets its answer too.
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    Try
+                                                        act(f)
+                                                    Catch ex As Exception
+                                                        予定外 &= ex.Message & " "
+                                                        f.Close()
+                                                    End Try
+                                                End Sub))
                 Exit For
+            ElseIf 待ち > 250 AndAlso f.Modal Then
+                ' A dialog that no answer waits for would hang the run: it is closed and reported.
+                予定外 &= f.GetType().Name & ":" & f.Text & ":" & If(TryCast(f, Form_MsgBox)?.TextboxMsg.Text, "") & " "
+                f.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub
@@ -74,6 +91,13 @@ Public MustInherit Class UITest
         Return p
     End Function
 
+    ''' <summary>
+    ''' A click as the user gives it, also on labels, which have no PerformClick.
+    ''' </summary>
+    Protected Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Timer1.Dispose()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -83,5 +107,6 @@ Public MustInherit Class UITest
         Module1.FM_見本Files_isOpen = False
         Directory.Delete(Dir, True)
         Assert.Empty(予定)
+        Assert.Null(予定外)
     End Sub
 End Class
