@@ -153,7 +153,7 @@ Public Class Form画像一括copy
     Private Sub ボタン表示()
         If 実行中 Then
             Button実行.Text = My.Resources.中断する
-        ElseIf My.Settings.拡大 Then
+        ElseIf CheckBox拡大.Checked Then
             Button実行.Text = My.Resources.縮小拡大
         Else
             Button実行.Text = My.Resources.縮小
