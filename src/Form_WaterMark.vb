@@ -202,9 +202,9 @@ Public Class Form_WaterMark
         End Select
         Select Case Me.ComboBox位置.Text
             Case "↖", "↑", "↗"
-                yokoApoint = 100
-            Case "↙", "↓", "↘"
                 yokoApoint = 0
+            Case "↙", "↓", "↘"
+                yokoApoint = 100
         End Select
 
         Me.Numericマーク位置縦.Value = yokoApoint
@@ -217,9 +217,11 @@ Public Class Form_WaterMark
     End Sub
 
     Private Sub Numericマーク位置横_ValueChanged_1(sender As Object, e As EventArgs) Handles Numericマーク位置横.ValueChanged
+        ComboBox位置設定()
         Chenged()
     End Sub
     Private Sub Numericマーク位置縦_ValueChanged_1(sender As Object, e As EventArgs) Handles Numericマーク位置縦.ValueChanged
+        ComboBox位置設定()
         Chenged()
     End Sub
     Private Sub NumericUpDown表示率_ValueChanged_1(sender As Object, e As EventArgs) Handles NumericUpDown表示率.ValueChanged
@@ -251,7 +253,7 @@ Public Class Form_WaterMark
             ' form's sample.
             .PictureBox1.Image = New Bitmap(Form画像一括copy.PictureBox1.Image)
             新Formを右横に配置(Me, FM_見本)
-            .Show()
+            .Show(Me)
             見本更新()
             .Show()
         End With

@@ -67,10 +67,9 @@ Public Class MainWindowTests
     Public Sub DroppedImageBecomesTheSample()
         Dim img As String = MakeImage(Dir, "drop.gif", 30, 50, Imaging.ImageFormat.Gif)
         Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, {img}), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
-        Dim raise = Sub(name As String) GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {e})
-        raise("OnDragEnter")
+        Raise(Main, "OnDragEnter", e)
         Assert.Equal(DragDropEffects.Copy, e.Effect)
-        raise("OnDragDrop")
+        Raise(Main, "OnDragDrop", e)
         Assert.Equal(img, Module1.サンプル画像path)
         Assert.Equal(50, Main.PictureBox1.Image.Height)
     End Sub

@@ -95,7 +95,29 @@ Public MustInherit Class UITest
     ''' A click as the user gives it, also on labels, which have no PerformClick.
     ''' </summary>
     Protected Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' A key pressed while the form has focus.
+    ''' </summary>
+    Protected Sub Press(f As Form, key As Keys)
+        Raise(f, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    Protected Sub Raise(c As Control, method As String, e As EventArgs)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Lets the program's timers and pending messages run for a while.
+    ''' </summary>
+    Protected Sub Wait(ms As Integer)
+        Dim t As Date = Now.AddMilliseconds(ms)
+        Do While Now < t
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
