@@ -10,8 +10,16 @@ Public Class Form画像一括copy
     Private 中断要求 As Boolean = False
     Private 終了予約 As Boolean = False
 
+    ''' <summary>
+    ''' The command line, set by My.MyApplication before the window loads.
+    ''' </summary>
+    Public 起動引数 As IList(Of String) = New String() {}
+    Private 即実行 As Boolean = False
+    Private 実行後終了 As Boolean = False
+
     Private Sub Form画像一括copy_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Folder_確保()
+        起動引数処理()
         List読込(ComboBox対象folder, My.Settings.対象folderList)
         List読込(ComboBox保存folder, My.Settings.保存folderList)
         List読込(ComboBoxピクセル, My.Settings.ピクセルList)
@@ -230,7 +238,7 @@ Public Class Form画像一括copy
             実行中 = False
             ボタン表示()
         End Try
-        If 終了予約 Then
+        If 終了予約 OrElse 実行後終了 Then
             Close()
         ElseIf 中断要求 Then
             MsgOK(My.Resources.中止メッセージ, My.Resources.中断する)
@@ -300,6 +308,84 @@ Public Class Form画像一括copy
         Dim fm As New Form_WaterMark
         fm.Form画像保存 = Me
         fm.Show()
+    End Sub
+
+#End Region
+
+#Region "設定"
+
+    ''' <summary>
+    ''' The My.Settings values that a run uses, written to and read from settings/NAME.gacopy.
+    ''' </summary>
+    Private ReadOnly 保存設定() As String = {"対象folder", "保存folder", "ピクセル", "拡大",
+        "mrk有効", "mrkFileName", "mrkサイズ率", "mrk表示率", "mrk位置率横", "mrk位置率縦", "mrk位置",
+        "ff連番名化", "ff開始番号", "ff書式", "ff接頭", "ff接尾", "fd連番名化", "fd開始番号", "fd書式", "fd接頭", "fd接尾"}
+
+    Private Function 設定path(name As String) As String
+        Return Path.Combine(Folder_settings, name & 設定拡張子)
+    End Function
+
+    Private Sub Button設定保存_Click(sender As Object, e As EventArgs) Handles Button設定保存.Click
+        Dim name As String = My.Settings.設定名
+        If name = "" Then Exit Sub
+        If File.Exists(設定path(name)) Then
+            If MsgIsOk(name & My.Resources.設定が既にあります上書きしますか, My.Resources.更新) = False Then Exit Sub
+        ElseIf MsgIsOk(name, My.Resources.設定保存確認) = False Then
+            Exit Sub
+        End If
+        Dim tx As String = ""
+        For Each n As String In 保存設定
+            tx &= n & "=" & CStr(My.Settings(n)) & vbCrLf
+        Next
+        TextWrite(設定path(name), tx)
+    End Sub
+
+    Private Sub Button設定呼出_Click(sender As Object, e As EventArgs) Handles Button設定呼出.Click
+        Dim fm As New Form_設定呼出
+        fm.ShowDialog()
+        If fm.ok Then 設定読込(fm.選択設定名)
+        fm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Loads settings/NAME.gacopy into My.Settings; the bound controls follow. False when there is
+    ''' no such file.
+    ''' </summary>
+    Private Function 設定読込(name As String) As Boolean
+        If File.Exists(設定path(name)) = False Then Return False
+        For Each line As String In Split(TextRead(設定path(name)), vbCrLf)
+            Dim i As Integer = line.IndexOf("=")
+            If i > 0 AndAlso Array.IndexOf(保存設定, line.Substring(0, i)) >= 0 Then
+                Dim n As String = line.Substring(0, i)
+                My.Settings(n) = Convert.ChangeType(line.Substring(i + 1), My.Settings(n).GetType())
+            End If
+        Next
+        My.Settings.設定名 = name
+        ' Mono's bindings do not follow a change made to My.Settings in code, so they are read again.
+        For Each c As Control In Controls
+            For Each b As Binding In c.DataBindings
+                b.ReadValue()
+            Next
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The command line: setting NAME is loaded; b: minimized, t: on top, j: run once shown,
+    ''' x: close when a run ends.
+    ''' </summary>
+    Private Sub 起動引数処理()
+        If 起動引数.Count = 0 Then Exit Sub
+        If 設定読込(起動引数(0)) = False Then MsgOK(設定path(起動引数(0)), "File not found")
+        Dim flags As String = If(起動引数.Count > 1, 起動引数(1).ToLower, "")
+        If flags.Contains("b") Then WindowState = FormWindowState.Minimized
+        TopMost = flags.Contains("t")
+        即実行 = flags.Contains("j")
+        実行後終了 = flags.Contains("x")
+    End Sub
+
+    Private Sub Form画像一括copy_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        If 即実行 Then 一括処理()
     End Sub
 
 #End Region

@@ -3,15 +3,9 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ProgramStartsWithItsFoldersBesideTheExe()
-        Dim exeDir As String = Path.GetDirectoryName(GetType(Form画像一括copy).Assembly.Location)
-        For Each f As String In Directory.GetFiles(exeDir, "*.dll").Concat(Directory.GetFiles(exeDir, "part.exe*"))
-            File.Copy(f, Path.Combine(Dir, Path.GetFileName(f)))
-        Next
-        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(Dir, "part.exe") & """") With {.UseShellExecute = False}
-        psi.EnvironmentVariables("HOME") = Dir
-        Using p As Diagnostics.Process = Diagnostics.Process.Start(psi)
+        Using p As Diagnostics.Process = StartProgram("")
             Dim t As Date = Now.AddSeconds(30)
-            Do Until Directory.Exists(Path.Combine(Dir, "settings")) OrElse Now > t
+            Do Until Directory.Exists(Path.Combine(Dir, "app", "settings")) OrElse Now > t
                 Threading.Thread.Sleep(100)
             Loop
             Threading.Thread.Sleep(1000)
@@ -19,7 +13,7 @@ Public Class MainWindowTests
             If running Then p.Kill()
             Assert.True(running)
         End Using
-        Assert.True(Directory.Exists(Path.Combine(Dir, "watermark")))
+        Assert.True(Directory.Exists(Path.Combine(Dir, "app", "watermark")))
     End Sub
 
     <Fact>

@@ -79,6 +79,21 @@ Public MustInherit Class UITest
     End Sub
 
     ''' <summary>
+    ''' Starts part.exe as the README does, from a copy in Dir/app, with HOME in Dir.
+    ''' </summary>
+    Protected Function StartProgram(args As String) As Diagnostics.Process
+        Dim exeDir As String = Path.GetDirectoryName(GetType(Form画像一括copy).Assembly.Location)
+        Dim app As String = Directory.CreateDirectory(Path.Combine(Dir, "app")).FullName
+        For Each f As String In Directory.GetFiles(exeDir, "*.dll").Concat(Directory.GetFiles(exeDir, "part.exe*"))
+            File.Copy(f, Path.Combine(app, Path.GetFileName(f)), True)
+        Next
+        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(app, "part.exe") & """ " & args) With {.UseShellExecute = False}
+        psi.EnvironmentVariables("HOME") = Dir
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        Return Diagnostics.Process.Start(psi)
+    End Function
+
+    ''' <summary>
     ''' Writes a w×h image of one colour in the given format.
     ''' </summary>
     Protected Function MakeImage(folder As String, name As String, w As Integer, h As Integer, format As Imaging.ImageFormat) As String
