@@ -121,7 +121,7 @@ Public Class Form画像一括copy
     ''' <summary>
     ''' The images of the folder in name order, without hidden and system files.
     ''' </summary>
-    Public Function 画像Files(folder As String) As List(Of String)
+    Private Function 画像Files(folder As String) As List(Of String)
         Dim files As New List(Of String)
         For Each f As String In Directory.GetFiles(folder)
             If is画像拡張子(Path.GetExtension(f)) AndAlso OKfileAttribute(f) Then files.Add(f)
@@ -133,7 +133,7 @@ Public Class Form画像一括copy
     ''' <summary>
     ''' Reads the image from a copy of its bytes, so the file is never locked.
     ''' </summary>
-    Public Function 画像読込(path As String) As Image
+    Private Function 画像読込(path As String) As Image
         Using ms As New MemoryStream(File.ReadAllBytes(path)), img As Image = Image.FromStream(ms)
             Return New Bitmap(img)
         End Using
@@ -249,7 +249,7 @@ Public Class Form画像一括copy
     ''' Scales the image so its longer side is the pixel size (larger only when 拡大 is on), adds the
     ''' watermark when it is on, and saves it in the source's own format.
     ''' </summary>
-    Public Sub 画像処理(元path As String, 保存path As String)
+    Private Sub 画像処理(元path As String, 保存path As String)
         Using ms As New MemoryStream(File.ReadAllBytes(元path)), img As Image = Image.FromStream(ms)
             Dim 率 As Double = CInt(My.Settings.ピクセル) / Math.Max(img.Width, img.Height)
             If 率 > 1 AndAlso My.Settings.拡大 = False Then 率 = 1
