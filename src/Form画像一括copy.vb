@@ -111,12 +111,19 @@ Public Class Form画像一括copy
     Private Sub 対象folder見本()
         Dim folder As String = ComboBox対象folder.Text
         If folder = "" OrElse Directory.Exists(folder) = False Then Exit Sub
-        If サンプル画像path <> "" AndAlso Path.GetDirectoryName(サンプル画像path) = Path.GetFullPath(folder).TrimEnd(Path.DirectorySeparatorChar) Then Exit Sub
+        If サンプル画像path <> "" AndAlso Path.GetDirectoryName(サンプル画像path) = Folder名(folder) Then Exit Sub
         For Each f As String In 画像Files(folder)
             サンプル画像指定(f)
             Exit For
         Next
     End Sub
+
+    ''' <summary>
+    ''' The full path of the folder without a trailing separator, so two spellings compare equal.
+    ''' </summary>
+    Private Function Folder名(folder As String) As String
+        Return Path.GetFullPath(folder).TrimEnd(Path.DirectorySeparatorChar)
+    End Function
 
     ''' <summary>
     ''' The images of the folder in name order, without hidden and system files.
@@ -202,7 +209,7 @@ Public Class Form画像一括copy
             Return False
         End If
         If 保存folder確保() = False Then Return False
-        If Path.GetFullPath(My.Settings.対象folder).TrimEnd(Path.DirectorySeparatorChar) = Path.GetFullPath(My.Settings.保存folder).TrimEnd(Path.DirectorySeparatorChar) Then
+        If Folder名(My.Settings.対象folder) = Folder名(My.Settings.保存folder) Then
             MsgOK(My.Resources.対象フォルダと保存フォルダは別にして下さい, My.Resources.縮小)
             Return False
         End If
