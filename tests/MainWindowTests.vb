@@ -42,6 +42,13 @@ Public Class MainWindowTests
         WhenShown(Of Form)(Sub(f) f.DialogResult = DialogResult.OK)
         Main.Button保存folder参照.PerformClick()
         Assert.Single(Messages)
+        ' The folder opens in the file manager; a missing one is reported.
+        Main.Button保存folder開く.PerformClick()
+        Assert.Single(Messages)
+        Main.ComboBox保存folder.Text = Path.Combine(Dir, "none")
+        Answer(True)
+        Main.Button保存folder開く.PerformClick()
+        Assert.StartsWith("Process Start:" & Path.Combine(Dir, "none"), Messages(1))
     End Sub
 
     <Fact>
