@@ -45,17 +45,24 @@ Public Class MainWindowTests
         ' The folder opens in the file manager; a missing one is reported.
         Main.Button保存folder開く.PerformClick()
         Assert.Single(Messages)
-        Main.ComboBox保存folder.Text = Path.Combine(Dir, "none")
-        Answer(True)
-        Main.Button保存folder開く.PerformClick()
-        Assert.StartsWith("Process Start:" & Path.Combine(Dir, "none"), Messages(1))
+        ' A missing folder or an empty box shows the path and the reason.
+        For Each folder As String In {Path.Combine(Dir, "none"), ""}
+            Main.ComboBox保存folder.Text = folder
+            Answer(True)
+            Main.Button保存folder開く.PerformClick()
+            Assert.StartsWith("Process Start:" & folder & vbCrLf, Messages.Last())
+            Dim reason As String = Messages.Last().Substring(("Process Start:" & folder & vbCrLf).Length)
+            Assert.NotEqual("", reason)
+            Assert.DoesNotContain(Dir, reason)
+        Next
     End Sub
 
     <Fact>
     Public Sub ListsAreEditedAsTextAndKeepTheCurrentValue()
         WhenShown(Of Form_List編集)(Sub(f)
                                         Assert.Equal(Settings.ピクセルList, f.TextBox1.Text)
-                                        f.TextBox1.Text = "100" & vbCrLf & vbCrLf & "200"
+                                        ' Mono's TextBox ends a typed line with LF alone.
+                                        f.TextBox1.Text = "100" & vbLf & vbCrLf & "200"
                                         f.Close()
                                     End Sub)
         Click(Main.Labelピクセル)
