@@ -193,7 +193,11 @@ Public Class Form画像一括copy
     Private Function 保存folder確保() As Boolean
         Dim folder As String = My.Settings.保存folder
         If Directory.Exists(folder) Then Return True
-        If folder = "" OrElse MsgIsOk(folder & My.Resources.保存フォルダが存在しません, My.Resources.作成) = False Then Return False
+        If folder = "" Then
+            MsgOK(My.Resources.保存フォルダが存在しません, My.Resources.縮小)
+            Return False
+        End If
+        If MsgIsOk(folder & My.Resources.保存フォルダが存在しません, My.Resources.作成) = False Then Return False
         Directory.CreateDirectory(folder)
         Return True
     End Function
@@ -261,9 +265,12 @@ Public Class Form画像一括copy
             Dim 率 As Double = CInt(My.Settings.ピクセル) / Math.Max(img.Width, img.Height)
             If 率 > 1 AndAlso My.Settings.拡大 = False Then 率 = 1
             Using bmp As New Bitmap(Math.Max(1, CInt(img.Width * 率)), Math.Max(1, CInt(img.Height * 率)))
-                Using g As Graphics = Graphics.FromImage(bmp)
+                Using g As Graphics = Graphics.FromImage(bmp), br As New TextureBrush(img, Drawing2D.WrapMode.TileFlipXY)
                     g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-                    g.DrawImage(img, 0, 0, bmp.Width, bmp.Height)
+                    ' The scaling samples past the edges; mirrored tiles keep the edges as opaque as the
+                    ' source (libgdiplus ignores an ImageAttributes wrap mode in DrawImage).
+                    br.ScaleTransform(CSng(bmp.Width / img.Width), CSng(bmp.Height / img.Height))
+                    g.FillRectangle(br, 0, 0, bmp.Width, bmp.Height)
                 End Using
                 If My.Settings.mrk有効 Then Mark見本からの処理(bmp)
                 bmp.Save(保存path, img.RawFormat)
@@ -323,10 +330,11 @@ Public Class Form画像一括copy
 
     ''' <summary>
     ''' The My.Settings values that a run uses, written to and read from settings/NAME.gacopy.
+    ''' fd開始番号 is left out: each run moves it on, so it keeps counting in My.Settings.
     ''' </summary>
     Private ReadOnly 保存設定() As String = {"対象folder", "保存folder", "ピクセル", "拡大",
         "mrk有効", "mrkFileName", "mrkサイズ率", "mrk表示率", "mrk位置率横", "mrk位置率縦", "mrk位置",
-        "ff連番名化", "ff開始番号", "ff書式", "ff接頭", "ff接尾", "fd連番名化", "fd開始番号", "fd書式", "fd接頭", "fd接尾"}
+        "ff連番名化", "ff開始番号", "ff書式", "ff接頭", "ff接尾", "fd連番名化", "fd書式", "fd接頭", "fd接尾"}
 
     Private Function 設定path(name As String) As String
         Return Path.Combine(Folder_settings, name & 設定拡張子)

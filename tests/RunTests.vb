@@ -35,6 +35,12 @@ Public Class RunTests
             Assert.Equal(Imaging.ImageFormat.Jpeg, img.RawFormat)
         End Using
         Assert.Equal(before, File.ReadAllBytes(png))
+        ' The corners and edges of a result are as opaque as the source.
+        Using img As New Bitmap(Path.Combine(Dst, "wide.png"))
+            For Each p As Point In {New Point(0, 0), New Point(199, 99), New Point(100, 0), New Point(0, 50)}
+                Assert.Equal(255, img.GetPixel(p.X, p.Y).A)
+            Next
+        End Using
         Assert.Empty(Messages)
     End Sub
 
@@ -73,9 +79,11 @@ Public Class RunTests
     Public Sub RefusalsSayWhyAndWriteNothing()
         MakeImage(Src, "a.png", 10, 10, Imaging.ImageFormat.Png)
         Folders("abc")
-        Answer(True, True, True, False)
+        Answer(True, True, True, True, False)
         Main.Button実行.PerformClick()
         Main.ComboBoxピクセル.Text = "100"
+        Main.ComboBox保存folder.Text = ""
+        Main.Button実行.PerformClick()
         Main.ComboBox保存folder.Text = Src
         Main.Button実行.PerformClick()
         Main.ComboBox対象folder.Text = Path.Combine(Dir, "none")
@@ -83,11 +91,12 @@ Public Class RunTests
         Main.ComboBox対象folder.Text = Src
         Main.ComboBox保存folder.Text = Path.Combine(Dir, "new")
         Main.Button実行.PerformClick()
-        Assert.Equal(4, Messages.Count)
+        Assert.Equal(5, Messages.Count)
         Assert.StartsWith("縮小ピクセルリスト:abc", Messages(0))
-        Assert.Contains("対象フォルダと保存フォルダは別にして下さい", Messages(1))
-        Assert.Contains("対象フォルダが存在しません", Messages(2))
-        Assert.StartsWith("作成:", Messages(3))
+        Assert.StartsWith("縮小: 保存フォルダが存在しません", Messages(1))
+        Assert.Contains("対象フォルダと保存フォルダは別にして下さい", Messages(2))
+        Assert.Contains("対象フォルダが存在しません", Messages(3))
+        Assert.StartsWith("作成:", Messages(4))
         Assert.False(Directory.Exists(Path.Combine(Dir, "new")))
         Assert.Single(Directory.GetFiles(Src))
         ' OK creates the missing save folder and the run goes on.
@@ -105,15 +114,13 @@ Public Class RunTests
         Next
         Folders()
         Dim text As String = ""
-        Dim press As New Timer With {.Interval = 1}
-        AddHandler press.Tick, Sub()
-                                   press.Stop()
-                                   text = Main.Button実行.Text
-                                   If byClose Then Main.Close() Else Main.Button実行.PerformClick()
-                               End Sub
+        ' Queued now, the press comes at the run's first look at the window's messages, after one image.
+        Main.BeginInvoke(New MethodInvoker(Sub()
+                                               text = Main.Button実行.Text
+                                               If byClose Then Main.Close() Else Main.Button実行.PerformClick()
+                                           End Sub))
         Answer(True)
         If byClose = False Then Answer(True)
-        press.Start()
         Main.Button実行.PerformClick()
         Assert.Equal("中断する", text)
         Assert.Single(Directory.GetFiles(Dst))

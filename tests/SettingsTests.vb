@@ -27,7 +27,9 @@ Public Class SettingsTests
         Assert.Contains("mrk有効=True", lines)
         Assert.Contains("fd接頭=F", lines)
         Assert.Contains("mrk位置=↘", lines)
-        Assert.Equal(21, lines.Length)
+        ' The folder number is left out, so it keeps counting from run to run.
+        Assert.Equal(20, lines.Length)
+        Assert.DoesNotContain(lines, Function(l) l.StartsWith("fd開始番号="))
         ' An existing name is asked about differently, and a no keeps the file.
         Main.ComboBoxピクセル.Text = "320"
         Answer(False, True)
@@ -98,18 +100,23 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub CommandLineOfTheBatLoadsRunsAndCloses()
+    Public Sub CommandLineOfTheBatLoadsRunsAndClosesAndTheFolderNumberCountsOn()
         Dim src As String = Path.Combine(Dir, "src")
         MakeImage(src, "a.png", 300, 100, Imaging.ImageFormat.Png)
         Directory.CreateDirectory(Path.Combine(Dir, "app", "settings"))
-        File.WriteAllText(Path.Combine(Dir, "app", "settings", "t.gacopy"), "対象folder=" & src & vbCrLf & "保存folder=" & Path.Combine(Dir, "dst") & vbCrLf & "ピクセル=30" & vbCrLf)
+        File.WriteAllText(Path.Combine(Dir, "app", "settings", "t.gacopy"), "対象folder=" & src & vbCrLf & "保存folder=" & Path.Combine(Dir, "dst") & vbCrLf & "ピクセル=30" & vbCrLf & "fd連番名化=True" & vbCrLf)
         Directory.CreateDirectory(Path.Combine(Dir, "dst"))
-        Using p As Diagnostics.Process = StartProgram("""t"" /jx")
-            Dim ended As Boolean = p.WaitForExit(60000)
-            If ended = False Then p.Kill()
-            Assert.True(ended)
-        End Using
-        Using img As New Bitmap(Path.Combine(Dir, "dst", "a.png"))
+        For Each start As Integer In {1, 2}
+            Using p As Diagnostics.Process = StartProgram("""t"" /jx")
+                Dim ended As Boolean = p.WaitForExit(60000)
+                If ended = False Then p.Kill()
+                Assert.True(ended)
+            End Using
+        Next
+        ' The second start reads user.config as the first one saved it at its close: fd開始番号, changed by
+        ' the run, and fd書式, left at its default, both came back.
+        Assert.Equal({"001", "002"}, Directory.GetDirectories(Path.Combine(Dir, "dst")).Select(Function(d) Path.GetFileName(d)).OrderBy(Function(d) d))
+        Using img As New Bitmap(Path.Combine(Dir, "dst", "002", "a.png"))
             Assert.Equal(New Size(30, 10), img.Size)
         End Using
     End Sub
