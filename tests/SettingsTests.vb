@@ -104,7 +104,7 @@ Public Class SettingsTests
         Dim src As String = Path.Combine(Dir, "src")
         MakeImage(src, "a.png", 300, 100, Imaging.ImageFormat.Png)
         Directory.CreateDirectory(Path.Combine(Dir, "app", "settings"))
-        File.WriteAllText(Path.Combine(Dir, "app", "settings", "t.gacopy"), "対象folder=" & src & vbCrLf & "保存folder=" & Path.Combine(Dir, "dst") & vbCrLf & "ピクセル=30" & vbCrLf & "fd連番名化=True" & vbCrLf)
+        File.WriteAllText(Path.Combine(Dir, "app", "settings", "t.gacopy"), "対象folder=" & src & vbCrLf & "保存folder=" & Path.Combine(Dir, "dst") & vbCrLf & "ピクセル=30" & vbCrLf & "fd連番名化=True" & vbCrLf & "fd開始番号=1" & vbCrLf)
         Directory.CreateDirectory(Path.Combine(Dir, "dst"))
         For Each start As Integer In {1, 2}
             Using p As Diagnostics.Process = StartProgram("""t"" /jx")
@@ -114,7 +114,7 @@ Public Class SettingsTests
             End Using
         Next
         ' The second start reads user.config as the first one saved it at its close: fd開始番号, changed by
-        ' the run, and fd書式, left at its default, both came back.
+        ' the run, and fd書式, left at its default, both came back; the setting does not set the number back.
         Assert.Equal({"001", "002"}, Directory.GetDirectories(Path.Combine(Dir, "dst")).Select(Function(d) Path.GetFileName(d)).OrderBy(Function(d) d))
         Using img As New Bitmap(Path.Combine(Dir, "dst", "002", "a.png"))
             Assert.Equal(New Size(30, 10), img.Size)
