@@ -87,7 +87,7 @@ Public Class Form_File名連番指示
         text更新()
     End Sub
 
-    Private Sub 日付書式_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combo書式.SelectedIndexChanged
+    Private Sub 日付書式_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combo書式.SelectedIndexChanged, combo書式.TextChanged
 
         text更新()
         timerSet()

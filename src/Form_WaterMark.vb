@@ -135,8 +135,7 @@ Public Class Form_WaterMark
     ''' </summary>
     Private Sub Form_WaterMark_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyData
-            Case Keys.Escape
-            Case Keys.C
+            Case Keys.Escape, Keys.C
                 Me.Close()
                 e.Handled = True
             Case Keys.E, Keys.Back, Keys.Space
@@ -172,7 +171,10 @@ Public Class Form_WaterMark
         Dim markPath As String = Path.Combine(Folder_watermark, fn)
         My.Settings.mrkFileName = fn
         ' Image.FromFile keeps the file open for as long as the image lives.
+        Dim old As Image = PictureBox1.Image
         PictureBox1.Image = Image.FromFile(markPath)
+        ' The mark shown before is released, so its file is no longer held open.
+        If old IsNot Nothing Then old.Dispose()
         Chenged()
     End Sub
     Private Function getPath() As String

@@ -5,7 +5,7 @@ Public Class Form_画像保存
     Private Sub Form_画像保存_Load(sender As Object, e As EventArgs) Handles Me.Load
         NumericUpDown1.Visible = My.Settings.ff連番名化
         ' The reset button appears only alongside the sequential-number picker.
-        Button1.Visible = NumericUpDown1.Visible
+        Button1.Visible = My.Settings.ff連番名化
         Formをマウス位置に配置(Me, OK_Button1)
     End Sub
 

@@ -184,6 +184,7 @@ Public Class Form_見本Files
 
     Private Sub GotoBackLine()
         With ListBox1
+            If MaxFileIX < 1 Then Return
             Dim ix As Integer = .SelectedIndex - 1
             ' Wraps from the first image to the last one. The parent entry and the folder entries
             ' are never reached this way.
@@ -198,7 +199,8 @@ Public Class Form_見本Files
     Private Sub GotoNextLine()
         With ListBox1
             If MaxFileIX < 1 Then Return
-            Dim ix As Integer = .SelectedIndex + 1
+            ' With nothing selected (-1), the first image comes next.
+            Dim ix As Integer = Math.Max(.SelectedIndex, 0) + 1
             ' Wraps from the last image back to the first.
             If ix > MaxFileIX Then
                 情報音()
@@ -352,6 +354,8 @@ Public Class Form_見本Files
                         i += 1
                     End If
                 Next
+                ' With every sibling hidden, the folder is its only sibling.
+                If サブフォルダ数 = 0 Then 姉妹達 = {Path}
 
                 ' -1 when the path is not in the list, so 妹 then starts at the first sibling and 姉
                 ' at the last.
@@ -359,6 +363,8 @@ Public Class Form_見本Files
 
             Catch ex As Exception
                 MsgOK(ex.Message, "ReadDirs")
+                ' As for a root, the folder is then its only sibling.
+                姉妹達 = {Path}
                 ix = -1
             End Try
         End Sub

@@ -33,7 +33,7 @@ Public MustInherit Class UITest
     End Property
 
     ''' <summary>
-    ''' Once a form of type T is shown, act is done to it; each call answers one form, in turn.
+    ''' Once a dialog of type T is shown, act is done to it; each call answers one dialog, in turn.
     ''' </summary>
     Protected Sub WhenShown(Of T As Form)(act As Action(Of T))
         予定.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(CType(f, T))))
@@ -54,7 +54,7 @@ Public MustInherit Class UITest
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         待ち += 1
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If 予定.Count > 0 AndAlso f.Visible AndAlso f IsNot Main AndAlso 予定(0).Key.IsInstanceOfType(f) AndAlso 済み.Add(f) Then
+            If 予定.Count > 0 AndAlso f.Visible AndAlso f.Modal AndAlso f IsNot Main AndAlso 予定(0).Key.IsInstanceOfType(f) AndAlso 済み.Add(f) Then
                 ' Once hidden, the form may be shown and answered again.
                 AddHandler f.VisibleChanged, Sub() If f.Visible = False Then 済み.Remove(f)
                 Dim act As Action(Of Form) = 予定(0).Value

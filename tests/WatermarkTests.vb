@@ -157,6 +157,16 @@ Public Class WatermarkTests
         Press(files, Keys.A)
         Assert.Equal({" ➡ a", " ➡ b", " ➡ c"}, files.ListBox1.Items.Cast(Of String).Skip(1).OrderBy(Function(x) x))
         Assert.Equal(a, Main.ComboBox対象folder.Text)
+        ' E there stays in that folder; in a folder picked in the dialog, D shows the first image.
+        Press(files, Keys.E)
+        Assert.Equal(Path.GetFileName(Dir), files.Text)
+        WhenShown(Of Form)(Sub(f)
+                               files.FolderBrowserDialog1.SelectedPath = b
+                               f.DialogResult = DialogResult.OK
+                           End Sub)
+        Press(files, Keys.C)
+        Press(files, Keys.D)
+        Assert.Equal(Path.Combine(b, "3.png"), Module1.サンプル画像path)
         ' G saves the sample alone.
         Main.ComboBox保存folder.Text = Path.Combine(Dir, "c")
         WhenShown(Of Form_画像保存)(Sub(f) f.OK_Button1.PerformClick())
