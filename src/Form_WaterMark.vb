@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class Form_WaterMark
-    Public Form画像保存 As Form画像一括copy
+    Public 親form As Form画像一括copy
     Private Sub Form_WaterMark_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         watermarkFiles()
         Button_OK.Select()
@@ -14,7 +14,7 @@ Public Class Form_WaterMark
 
     Private Sub Form_WaterMark_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         ' This lets the main form open the dialog again.
-        Form画像保存.FormWaterMark_isOpen = False
+        親form.FormWaterMark_isOpen = False
         見本閉じる()
     End Sub
 
@@ -50,7 +50,7 @@ Public Class Form_WaterMark
             MsgOK(My.Resources.watermarkフォルダに透過画像がありません, "watermark Files")
             ProcessStart(Folder_watermark)
             Help("watermark")
-            Form画像保存.FormWaterMark_isOpen = False
+            親form.FormWaterMark_isOpen = False
         End If
     End Sub
 
@@ -71,7 +71,7 @@ Public Class Form_WaterMark
         If ComboBox位置.Focused = True Then Exit Sub
 
         'Property:Maximum=100
-        Dim chenge As Integer = Convert.ToInt32(Numericマーク位置横.Value) '0 >  <100
+        Dim 位置横 As Integer = Convert.ToInt32(Numericマーク位置横.Value) '0 >  <100
 
         Dim LRmoji As String = ""
 
@@ -79,7 +79,7 @@ Public Class Form_WaterMark
         ' vertical 10 and horizontal 80 give "↗", and 50 and 50 give "×".
         Select Case Numericマーク位置縦.Value
             Case 0 To 33
-                Select Case chenge
+                Select Case 位置横
                     Case 0 To 33
                         LRmoji = "↖"
                     Case 67 To 100
@@ -89,7 +89,7 @@ Public Class Form_WaterMark
                 End Select
 
             Case 67 To 100
-                Select Case chenge
+                Select Case 位置横
                     Case 0 To 33
                         LRmoji = "↙"
                     Case 67 To 100
@@ -98,7 +98,7 @@ Public Class Form_WaterMark
                         LRmoji = "↓"
                 End Select
             Case Else
-                Select Case chenge
+                Select Case 位置横
                     Case 0 To 33
                         LRmoji = "←"
                     Case 67 To 100
@@ -191,26 +191,25 @@ Public Class Form_WaterMark
         ' ComboBox位置設定, cannot feed back into them.
         If Me.ComboBox位置.Focused = False Then Exit Sub
 
-        ' tateApoint ends up in the horizontal box and yokoApoint in the vertical one; an arrow
-        ' that names no side or height keeps 50.
-        Dim tateApoint As Integer = 50
+        ' An arrow that names no side or height keeps 50.
         Dim yokoApoint As Integer = 50
+        Dim tateApoint As Integer = 50
 
         Select Case Me.ComboBox位置.Text
             Case "↖", "←", "↙"
-                tateApoint = 0
+                yokoApoint = 0
             Case "↗", "→", "↘"
-                tateApoint = 100
+                yokoApoint = 100
         End Select
         Select Case Me.ComboBox位置.Text
             Case "↖", "↑", "↗"
-                yokoApoint = 0
+                tateApoint = 0
             Case "↙", "↓", "↘"
-                yokoApoint = 100
+                tateApoint = 100
         End Select
 
-        Me.Numericマーク位置縦.Value = yokoApoint
-        Me.Numericマーク位置横.Value = tateApoint
+        Me.Numericマーク位置縦.Value = tateApoint
+        Me.Numericマーク位置横.Value = yokoApoint
 
     End Sub
 

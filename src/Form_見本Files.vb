@@ -155,8 +155,8 @@ Public Class Form_見本Files
         Dim pathnew As String = ""
         ' Both arrow markers are three characters (space, arrow, space), so the first three
         ' characters tell a folder entry apart, and Mid(selectname, 4) drops the marker.
-        Dim sss3 As String = Mid(selectname, 1, 3)
-        Select Case sss3
+        Dim 矢印 As String = Mid(selectname, 1, 3)
+        Select Case 矢印
             Case 右矢印
                 selectFolder = True
                 pathnew = Path.Combine(見本folder, Mid(selectname, 4))

@@ -320,7 +320,7 @@ Public Class Form画像一括copy
         If FormWaterMark_isOpen OrElse PictureBox1.Image Is Nothing Then Exit Sub
         FormWaterMark_isOpen = True
         Dim fm As New Form_WaterMark
-        fm.Form画像保存 = Me
+        fm.親form = Me
         fm.Show()
     End Sub
 
