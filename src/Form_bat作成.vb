@@ -57,7 +57,7 @@ Public Class Form_bat作成
     Private Function Q(str) As String
         ' Wraps the value in double quotes so that paths and names containing spaces stay one
         ' argument.
-        Return ChrW(&H22) & str & ChrW(&H22)
+        Return ControlChars.Quote & str & ControlChars.Quote
     End Function
 
     Private Sub CheckBoxB_Leave(sender As Object, e As EventArgs) Handles CheckBoxB.Leave

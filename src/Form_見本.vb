@@ -5,8 +5,8 @@ Public Class Form_見本
 
     Private Sub Form_Mark見本_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
 
-        ' A value of 0 is Normal, so a minimized or maximized size is never saved.
-        If Me.WindowState = 0 AndAlso
+        ' A minimized or maximized size is never saved.
+        If Me.WindowState = FormWindowState.Normal AndAlso
             Me.Size <> My.Settings.mkdSize Then
             My.Settings.mkdSize = Me.Size
         End If

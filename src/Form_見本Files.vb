@@ -54,13 +54,10 @@ Public Class Form_見本Files
     End Sub
 
     Private Sub NewListFiles(path As String)
-        Dim NewFolder As String
-
         ' Also True for Nothing, so going to the parent from a drive root does nothing.
         If path = "" Then Return
-        NewFolder = path
 
-        ListFiles(NewFolder)
+        ListFiles(path)
 
         ' Index 1 is the first image. Selecting it shows it through SelectedIndexChanged. The main
         ' form's target folder is updated only when the new folder has an image.

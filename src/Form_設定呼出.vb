@@ -52,7 +52,7 @@ Public Class Form_設定呼出
     Private Sub 削除()
         Dim f As String = ListBox1.SelectedItem
         If MsgIsOk(My.Resources.設定削除 & ":" & f, My.Resources.設定削除) Then
-            Dim path = IO.Path.Combine(Folder_settings, f & ".gacopy")
+            Dim path = IO.Path.Combine(Folder_settings, f & 設定拡張子)
             Try
                 My.Computer.FileSystem.DeleteFile(path, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
 

@@ -161,7 +161,6 @@ Module Module1
     End Sub
 
     Public Sub 新Formを指定位置に配置(myForm As Form, pos As Point, newForm As Form)
-        Dim p As Point = myForm.PointToScreen(pos)
         Dim fm As Rectangle
         fm.Size = newForm.Size
         fm.Location = myForm.PointToScreen(pos)

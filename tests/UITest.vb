@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Base of the tests: the main window as the program starts it (its default instance, settings at
-''' their defaults), a fresh folder for each test, and answers for the dialogs a job opens.
+''' their defaults), a fresh folder for each test, and answers for the dialogs a test opens.
 ''' </summary>
 Public MustInherit Class UITest
     Implements IDisposable
